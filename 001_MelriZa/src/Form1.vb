@@ -1,0 +1,3 @@
+Partial Class Form1
+
+End Class

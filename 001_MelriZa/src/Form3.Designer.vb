@@ -1,0 +1,27 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Form3
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents txtMada As TextBox
+    Friend WithEvents btnSearchRef As Button
+    Friend WithEvents lvRefs As ListView
+    Friend WithEvents btnShowBooksRef As Button
+    Friend WithEvents pnlBooksRef As Panel
+    Friend WithEvents btnCloseBooksRef As Button
+    Friend WithEvents lstBooksRef As ListBox
+End Class
