@@ -18,6 +18,29 @@ Public Class LegislationDataReader   ' قارئ ملفات البيانات
     ''' </summary>
     Public Const EncodingCodePage As Integer = 1256
 
+    ''' <summary>
+    ''' Each text block of the BASETEXT file is 1400 bytes.
+    ''' </summary>
+    Private Const TextBlockSize As Integer = 1400
+
+    ''' <summary>
+    ''' The BASETEXT file (folder\1279\1370) and the INDEX file beside it (folder\1279\1371).
+    ''' </summary>
+    Public ReadOnly TextFilePath, LawFilePath As String
+
+    ''' <summary>
+    ''' The licence key file, in the product's settings folder (C:\milatro\product\Key.txt).
+    ''' </summary>
+    Public Shared ReadOnly Property KeyFilePath As String
+        Get
+            Return Path.Combine("C:\milatro", Gl_ProductNameIs, "Key.txt")
+        End Get
+    End Property
+
+    Public Sub New(ByVal folder As String)
+        TextFilePath = Path.Combine(folder, "1279", "1370")
+        LawFilePath = Path.Combine(folder, "1279", "1371")
+    End Sub
 
     ' ================================================================
     '  INDEX FILE — read one record (بحث بالرقم، تاريخ)

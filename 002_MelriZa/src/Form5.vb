@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Linq
 Imports System.Text
 
-Public Class Form5
+Partial Public Class Form5
 
     ' Form-level variables to support multiple subroutines
     Private engMainFolderIs As String = ""

@@ -1,6 +1,6 @@
 Imports System.IO
 
-Public Class Form7 
+Partial Public Class Form7
 
     Private ReadOnly tooltip1 As New ToolTip()
 

@@ -1,4 +1,4 @@
-Public Class TxtSetupStore
+Public Class TxtSetupGrid
 
     ' Holds all grid data: [row, column] where rows 1..5, columns 1..12
     Private data(5, 12) As String
