@@ -11,6 +11,34 @@ Partial Class Form1
         End Try
     End Sub
 
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        btnShowClassificationView = New Button()
+        SuspendLayout()
+        ' 
+        ' btnShowClassificationView
+        ' 
+        btnShowClassificationView.Location = New Point(12, 12)
+        btnShowClassificationView.Name = "btnShowClassificationView"
+        btnShowClassificationView.Size = New Size(200, 40)
+        btnShowClassificationView.TabIndex = 0
+        btnShowClassificationView.Text = "Classification"
+        btnShowClassificationView.UseVisualStyleBackColor = True
+        ' 
+        ' Form1
+        ' 
+        AutoScaleDimensions = New SizeF(10F, 25F)
+        AutoScaleMode = AutoScaleMode.Font
+        ClientSize = New Size(800, 450)
+        Controls.Add(btnShowClassificationView)
+        Name = "Form1"
+        Text = "Form1"
+        ResumeLayout(False)
+    End Sub
+
     Friend WithEvents pnlToolbar As Panel
     Friend WithEvents Button4 As Button
     Friend WithEvents btnHelp2 As Button

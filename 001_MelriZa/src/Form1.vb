@@ -5,4 +5,8 @@ Partial Class Form1
     ''' </summary>
     Public CurrentLawTitle As String
 
+    Private Sub btnShowClassificationView_Click(sender As Object, e As EventArgs) Handles btnShowClassificationView.Click
+        Form7.Show()
+    End Sub
+
 End Class
