@@ -7,6 +7,34 @@ Partial Class Form2
         MyBase.Dispose(disposing)
     End Sub
 
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        btnTranslate = New Button()
+        SuspendLayout()
+        ' 
+        ' btnTranslate
+        ' 
+        btnTranslate.Location = New Point(12, 12)
+        btnTranslate.Name = "btnTranslate"
+        btnTranslate.Size = New Size(200, 40)
+        btnTranslate.TabIndex = 0
+        btnTranslate.Text = "Translate"
+        btnTranslate.UseVisualStyleBackColor = True
+        ' 
+        ' Form2
+        ' 
+        AutoScaleDimensions = New SizeF(10F, 25F)
+        AutoScaleMode = AutoScaleMode.Font
+        ClientSize = New Size(800, 450)
+        Controls.Add(btnTranslate)
+        Name = "Form2"
+        Text = "Form2"
+        ResumeLayout(False)
+    End Sub
+
     Friend WithEvents rtbArticle As RichTextBox
     Friend WithEvents btnLoad As Button
     Friend WithEvents btnGoToArticle As Button

@@ -11,4 +11,8 @@ Partial Public Class Form2
         End Set
     End Property
 
+    Private Sub btnTranslate_Click(sender As Object, e As EventArgs) Handles btnTranslate.Click
+        Form5.Show()
+    End Sub
+
 End Class
