@@ -33,7 +33,7 @@ Partial Public Class Form7
 
         ' The highest image number NN of Class_NN_, so a missing number does not drop the last image.
         Dim totalImages As Integer = classImages.Select(Function(f) CInt(Val(Mid(Path.GetFileName(f), 7, 2)))).DefaultIfEmpty(0).Max()
-        ' Rows are total / 2 rounded up, so 5 images need 3 rows.
+        ' Rows are total / 2 rounded up, so images up to Class_05 need 3 rows.
         Dim rowCount As Integer = totalImages \ 2
         If totalImages Mod 2 <> 0 Then rowCount += 1 
 
