@@ -38,7 +38,7 @@ Public Class LegislationDataReaderTests
         Directory.CreateDirectory(Path.Combine(folder, "C:", "milatro", "Tst"))
         File.WriteAllText(LegislationDataReader.KeyFilePath, "serial" & ChrW(30) & "user" & ChrW(30) & "SecretKey" & ChrW(30))
         Dim protectedText As String = clsCrypto.XOREncryption("SecretKey" & "5", "##mArticle 1##tThe text.")
-        Assert.NotEqual("##mArticle 1##tThe text.", protectedText)
+        Assert.Equal("  """, clsCrypto.XOREncryption("AB", "abc"))
         File.WriteAllText(Path.Combine(folder, "1279", "1370"), "0123456789" & protectedText & "tail")
 
         Dim range As String = New LegislationDataReader(folder).ReadFixedByteRange(10, 10 + protectedText.Length - 3)
