@@ -1,10 +1,8 @@
-Imports System.Text
 Imports System.Windows.Forms
 Imports MelriZa
 
 Public Class Form2Tests
 
-    Private ReadOnly arabic As Encoding = Encoding.GetEncoding(1256)
     Private ReadOnly driveC As String
 
     ''' <summary>
@@ -17,7 +15,7 @@ Public Class Form2Tests
         Directory.CreateDirectory(Path.Combine(driveC, "milatro", "Com"))
         Directory.SetCurrentDirectory(folder)
         WindowsDrive.MakeLinks("Com")
-        File.WriteAllText(Path.Combine(driveC, "milatro", "Com", "Key.txt"), "serial" & ChrW(30) & "user" & ChrW(30) & "TestKey", arabic)
+        File.WriteAllText(Path.Combine(driveC, "milatro", "Com", "Key.txt"), "serial" & ChrW(30) & "user" & ChrW(30) & "TestKey", Arabic1256.Encoding)
         Gl_ProductNameIs = "Com"
         Gl_WantedVersionIs = "C:\MilaTro\Com_Arb-19960304"
         FILE_NAME = "12"
@@ -32,18 +30,18 @@ Public Class Form2Tests
     Private Sub LayOutEnglishLaw(ByVal lstLine As String, ByVal englishText As String)
         Dim engFolder As String = Path.Combine(driveC, "MilaTro", "Com_Eng")
         Directory.CreateDirectory(Path.Combine(engFolder, "Lst"))
-        File.WriteAllText(Path.Combine(engFolder, "Lst", "ComAraEng.Txt"), "3" & vbTab & "1" & vbCrLf & lstLine & vbCrLf, arabic)
+        File.WriteAllText(Path.Combine(engFolder, "Lst", "ComAraEng.Txt"), "3" & vbTab & "1" & vbCrLf & lstLine & vbCrLf, Arabic1256.Encoding)
         Directory.CreateDirectory(Path.Combine(driveC, "MilaTro", "Com_Eng-20240101"))
         Dim version As String = Path.Combine(driveC, "MilaTro", "Com_Eng-20250602")
         Directory.CreateDirectory(Path.Combine(version, "1279"))
         Directory.CreateDirectory(Path.Combine(version, "PTR"))
 
         ' The index value 213192493 makes the PTR positions the 1370 file's positions plus one.
-        File.WriteAllText(Path.Combine(version, "1279", "1371"), New String("0"c, (7 + 999) * 9) & StrReverse("213192493") & "000000000", arabic)
+        File.WriteAllText(Path.Combine(version, "1279", "1371"), New String("0"c, (7 + 999) * 9) & StrReverse("213192493") & "000000000", Arabic1256.Encoding)
         Dim protectedText As String = clsCrypto.XOREncryption("TestKey" & "7", englishText)
-        File.WriteAllText(Path.Combine(version, "1279", "1370"), New String("x"c, 100) & protectedText & "yyy", arabic)
+        File.WriteAllText(Path.Combine(version, "1279", "1370"), New String("x"c, 100) & protectedText & "yyy", Arabic1256.Encoding)
         Dim article2 As String = (101).ToString("D8") & (100 + protectedText.Length - 2).ToString("D8")
-        File.WriteAllText(Path.Combine(version, "PTR", "7.PTR"), New String("9"c, 32) & article2 & New String("9"c, 16), arabic)
+        File.WriteAllText(Path.Combine(version, "PTR", "7.PTR"), New String("9"c, 32) & article2 & New String("9"c, 16), Arabic1256.Encoding)
     End Sub
 
     ''' <summary>Shows Form2 and clicks Translate; gives the Form5 that opens.</summary>
