@@ -37,9 +37,11 @@ Public Class TxtSetupStore
         Set(value As String)
             Dim k = row.ToString("D2") & ":" & column.ToString("D5")
             ' Assigning an empty string or Nothing removes the key, so the cell is not written by
-            ' Save.
+            ' Save. A "|" would be read back as a cell separator, so such a value is refused.
             If String.IsNullOrEmpty(value) Then
                 m_Data.Remove(k)
+            ElseIf value.Contains("|") Then
+                Throw New ArgumentException("A cell cannot hold the cell separator ""|"".", NameOf(value))
             Else
                 m_Data(k) = value
             End If

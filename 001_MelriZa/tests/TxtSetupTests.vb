@@ -32,6 +32,7 @@ Public Class TxtSetupTests
         store(64, 0) = "last"
         store(5, 7) = "gone"
         store(5, 7) = ""
+        Assert.Throws(Of ArgumentException)(Sub() store(2, 3) = "x|y")
 
         store.Save(filePath)
 
@@ -50,6 +51,7 @@ Public Class TxtSetupTests
         Dim grid As New TxtSetupGrid()
         grid(1, 1) = "A"
         grid(5, 12) = "L"
+        Assert.Throws(Of ArgumentException)(Sub() grid(1, 2) = "x|y")
 
         grid.Save(filePath)
 

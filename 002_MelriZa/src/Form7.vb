@@ -23,6 +23,8 @@ Partial Public Class Form7
 
     ' Lay out the classification images in two columns
     Private Sub LoadClassificationImages()
+        ' Disposing each tile first releases its image (and the image's file) before the grid is cleared.
+        For Each tile As Control In pnlImageGrid.Controls.Cast(Of Control)().ToArray() : tile.Dispose() : Next
         pnlImageGrid.Controls.Clear()
 
         Dim imageFolder As String = Path.Combine(Directory.GetCurrentDirectory(), "images")
@@ -74,6 +76,8 @@ Partial Public Class Form7
 
         ' Hovering shows the file name in the window title, and the title is not reset afterwards.
         AddHandler pic.MouseMove, Sub(s, e) Me.Text = tipText
+        ' A PictureBox does not dispose its image, so the tile does it when the form or the grid disposes it.
+        AddHandler pic.Disposed, Sub(s, e) If pic.Image IsNot Nothing Then pic.Image.Dispose()
         pnlImageGrid.Controls.Add(pic) 
     End Sub
 

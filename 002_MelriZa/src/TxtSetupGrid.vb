@@ -24,6 +24,8 @@ Public Class TxtSetupGrid
         Set(value As String)
             If row < 1 OrElse row > 5 Then Return
             If column < 1 OrElse column > 12 Then Return
+            ' Save joins the cells with "|" and Load splits on it, so a "|" in a value is refused.
+            If value IsNot Nothing AndAlso value.Contains("|") Then Throw New ArgumentException("A cell cannot hold the cell separator ""|"".", NameOf(value))
             data(row, column) = value
         End Set
     End Property
