@@ -2,7 +2,10 @@ Imports System.IO
 Imports System.Linq
 Imports System.Text
 
-Partial Public Class Form5
+''' <summary>
+''' Partial with Form5.Designer.vb, which declares its controls and Dispose.
+''' </summary>
+Public Class Form5
 
     ' Form-level variables to support multiple subroutines
     Private engMainFolderIs As String = ""

@@ -1,6 +1,9 @@
 Imports System.IO
 
-Partial Public Class Form7
+''' <summary>
+''' Partial with Form7.Designer.vb, which declares its controls and Dispose.
+''' </summary>
+Public Class Form7 
 
     Private ReadOnly tooltip1 As New ToolTip()
 
