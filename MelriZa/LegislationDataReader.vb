@@ -87,7 +87,7 @@ Public Class LegislationDataReader   ' قارئ ملفات البيانات
         'Each block is 1400 bytes which is equivalent to 700 characters
         'For each index value there are two blocks
         'Thus byte position is (number of record -1) *1400*2
-        Return ((indexValue - 1) * 1400 * 2)
+        Return ((indexValue - 1) * TextBlockSize * 2)
     End Function
 
 
