@@ -92,10 +92,10 @@ Public Class Form5
 
         ' Get the date of Gl_WantedVersionIs (the Arabic folder) from its last 8 characters
         ' Eg "C:\MilaTro\Com_Arb-19960304"
-        Dim buff As String = Gl_WantedVersionIs.TrimEnd().Substring(Math.Max(0, Gl_WantedVersionIs.TrimEnd().Length - 8))
+        Dim arabicDate As String = Gl_WantedVersionIs.TrimEnd().Substring(Math.Max(0, Gl_WantedVersionIs.TrimEnd().Length - 8))
         ' If the trimmed path is shorter than 8 characters, the Arabic date label keeps its
         ' previous text.
-        If buff.Length = 8 Then lblArabicDate.Text = $"{buff.Substring(6, 2)}-{buff.Substring(4, 2)}-{buff.Substring(0, 4)}"
+        If arabicDate.Length = 8 Then lblArabicDate.Text = $"{arabicDate.Substring(6, 2)}-{arabicDate.Substring(4, 2)}-{arabicDate.Substring(0, 4)}"
 
         ' Code from Sub OpenFileForEnglish(tmpFileNameIs As String, folderIs As Integer) in WordProcessor.cls
         LoadAndRenderEnglishArticle()
@@ -328,13 +328,13 @@ Public Class Form5
         ' original text.
         textFromArb = textFromArb.Replace("@", "")
 
-        Dim words1() As String = textFromArb.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+        Dim arabicWords() As String = textFromArb.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
 
         ' Display translation percent if there are English words
         If engNumberOfWords > 0 Then
             ' Arabic words divided by English words: 90 Arabic and 100 English gives 90%. The
             ' result can exceed 100. With no English words the label keeps its previous text.
-            Dim wordsPercent As Integer = CInt((words1.Length / engNumberOfWords) * 100)
+            Dim wordsPercent As Integer = CInt((arabicWords.Length / engNumberOfWords) * 100)
             lblTranslationPercent.Text = wordsPercent & "%"
             ' The percentage is visible only above 85% and when the Arabic text has more than 200
             ' non-space characters.
