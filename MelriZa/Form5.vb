@@ -212,7 +212,7 @@ Public Class Form5
                 rtbEnglish.Text = "Article not available in translation ..."
                 Exit Sub
             End If
-            ptrStream.Seek(CLng(ARTICLE * 16), SeekOrigin.Begin)
+            ptrStream.Seek(ARTICLE * 16, SeekOrigin.Begin)
             Dim ptrBuffer16(15) As Byte
             ptrStream.Read(ptrBuffer16, 0, 16)
             Dim ptrString As String = Encoding.ASCII.GetString(ptrBuffer16)
@@ -315,7 +315,7 @@ Public Class Form5
         lblCharCount.Text = engNumberOfChars.ToString()
 
         ' Code from CalculateArabicCharacteristics(ByRef wordsPercent As Integer) in Module1.bas
-        Dim textFromArb As String = gl_ArticleTextForCopyIs
+        Dim textFromArb As String = Gl_ArticleTextForCopyIs
 
         ' The bare "##" comes last so that the longer markers ending in "#" are removed whole
         ' first.
@@ -342,7 +342,7 @@ Public Class Form5
         End If
 
         ' Display amend flag if arabic amend flag is set
-        lblAmendedFlag.Visible = gl_ArticleTextForCopyIs.Contains("@")
+        lblAmendedFlag.Visible = Gl_ArticleTextForCopyIs.Contains("@")
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
